@@ -1,8 +1,3 @@
-Imports System.Net
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
-Imports Xunit
-
 ' Drives WebForm1.aspx as run.sh serves it, over HTTP.
 Public Class WebForm1Tests
     Private ReadOnly Client As New HttpClient With {.BaseAddress = New Uri("http://127.0.0.1:8080/")}
